@@ -1,0 +1,51 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Text
+Public Class Form1
+
+
+    Dim m_sClinet As Socket = Nothing        'UDP客户端SOKET
+    Dim m_ipeDst As IPEndPoint
+
+    Private Sub BUTTON_CONNECT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BUTTON_CONNECT.Click
+        Dim Port As Integer = Integer.Parse(TEXT_SRCPORT.Text)               '获取端口
+        Dim DstPort As Integer = Integer.Parse(TEXT_PORT.Text)               '获取端口
+        Dim ip As IPAddress = IPAddress.Parse(TEXT_IP.Text)                  '获取IP
+        m_ipeDst = New IPEndPoint(ip, DstPort)
+        Dim ipeSrc As IPEndPoint = New IPEndPoint(IPAddress.Any, Port)
+
+        m_sClinet = New Socket(AddressFamily.InterNetwork, _
+                               SocketType.Dgram, _
+                               ProtocolType.Udp)        '创建套接字
+        m_sClinet.Bind(ipeSrc)
+        ' The 1 ms timeout keeps each tick's ReceiveFrom from stalling the UI; when nothing
+        ' arrives it throws a SocketException, which the tick's Catch ignores.
+        m_sClinet.ReceiveTimeout = 1              '设置1毫秒钟每轮调用Receive
+        ' The timer is started only after Bind, so Tick always has a socket.
+        Timer1.Enabled = True
+    End Sub
+    
+    Private Sub BUTTON_SEND_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BUTTON_SEND.Click
+        Dim strMsg As String = TEXT_SEND.Text
+        Dim msgbuf As Byte() = ASCIIEncoding.ASCII.GetBytes(strMsg)                   '将字符串转化为字节数组,即编码
+        ' Requires BUTTON_CONNECT to have run first.
+        m_sClinet.SendTo(msgbuf, msgbuf.Length, SocketFlags.None, m_ipeDst)           '转化为字节流方式发送
+    End Sub
+    
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+
+        ' VB array bounds are inclusive, so this buffer holds 1025 bytes.
+        Dim recvbuff As Byte() = New Byte(1024) {}
+        Try
+
+            Dim ipeSrc As IPEndPoint = New IPEndPoint(IPAddress.Any, 0)
+            Dim eptempSrc As EndPoint = ipeSrc
+            ' Reads at most one datagram per tick.
+            Dim nReaded As Integer = m_sClinet.ReceiveFrom(recvbuff, eptempSrc)     '接收数据包
+            Dim szBuf As String = ASCIIEncoding.ASCII.GetString(recvbuff, 0, nReaded)       '将字节数组转化为字符串(字节流转化为规定编码)
+            richTextBox1.AppendText(szBuf)
+
+        Catch sExcept As SocketException
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,113 @@
+Imports System.Net
+Imports System.Net.Sockets
+
+Public Class Form1
+    Delegate Sub AddClientToList(ByVal strName As String)
+    Delegate Sub DeletClientFromList(ByVal strName As String)
+    Delegate Sub AddRecvToText(ByVal strName As String)
+    Private m_aryClients As New ArrayList
+    Private m_sServer As Socket
+
+    Private Sub button_StartServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button_StartServer.Click
+        Dim aryLocalAddr() As IPAddress = Nothing
+        ' Parsing happens outside the Try, so non-numeric port text throws here rather than
+        ' returning quietly.
+        Dim port As Integer = Integer.Parse(textBox_port.Text)
+
+        Try
+            'IP address  
+            Dim strHostName As String = System.Net.Dns.GetHostName()
+            Dim iphostentry As IPHostEntry = System.Net.Dns.GetHostByName(strHostName)
+            aryLocalAddr = iphostentry.AddressList
+        Catch ex As Exception
+        End Try
+
+        ' A failed host lookup leaves the array Nothing, and the server is not started.
+        If aryLocalAddr Is Nothing Then
+            Return
+        End If
+
+        If aryLocalAddr.Length < 1 Then
+            Return
+        End If
+
+        m_sServer = New System.Net.Sockets.Socket(System.Net.Sockets.AddressFamily.InterNetwork, System.Net.Sockets.SocketType.Stream, System.Net.Sockets.ProtocolType.Tcp)
+        ' Binds only the first address from the host lookup. The socket is IPv4, so that address
+        ' must be IPv4 too.
+        m_sServer.Bind(New System.Net.IPEndPoint(aryLocalAddr(0), port))
+        m_sServer.Listen(10)
+        m_sServer.BeginAccept(New AsyncCallback(AddressOf OnAccepted), m_sServer)
+
+    End Sub
+
+    Protected Overridable Sub OnAccepted(ByVal ar As IAsyncResult)
+        Dim sListen As Socket = CType(ar.AsyncState, Socket)
+        Dim sock As Socket = sListen.EndAccept(ar)
+        m_aryClients.Add(sock)
+
+        AddClientToListBox(sock.RemoteEndPoint.ToString())
+
+        Dim state As StateObject = New StateObject
+        state.workSocket = sock
+        ' Accept is re-armed before receiving, because each BeginAccept yields only one
+        ' connection.
+        m_sServer.BeginAccept(New AsyncCallback(AddressOf OnAccepted), m_sServer)
+        sock.BeginReceive(state.buffer, 0, StateObject.BufferSize, SocketFlags.None, AddressOf ReadCallback, state)
+    End Sub
+    Protected  Overridable Sub ReadCallback(ByVal ar As IAsyncResult) 
+        Dim content As String = String.Empty
+        Dim state As StateObject = CType(ar.AsyncState, StateObject)
+        Dim sock As Socket = state.workSocket
+        Dim bytesRead As Integer = sock.EndReceive(ar)
+        ' Zero bytes means the peer closed its side.
+        If bytesRead = 0 Then
+            ' The endpoint is read before Close, because it cannot be read from a closed socket.
+            DeleteClientFromListBox(sock.RemoteEndPoint.ToString())
+            m_aryClients.Remove(sock)
+            sock.Close()
+        Else
+            ' Each chunk is decoded alone, so one message may arrive split across calls.
+            AddRecvToTextBox(System.Text.Encoding.ASCII.GetString(state.buffer, 0, bytesRead))
+            sock.BeginReceive(state.buffer, 0, StateObject.BufferSize, SocketFlags.None, AddressOf ReadCallback, state)
+        End If
+    End Sub
+
+    Protected Sub AddClientToListBox(ByVal s As String)
+        ' Socket callbacks run off the UI thread. Invoke runs this again on the UI thread and
+        ' waits for it.
+        If (listBox_client.InvokeRequired) Then
+            Dim d As New AddClientToList(AddressOf AddClientToListBox)
+            Me.Invoke(d, New Object(0) {s})
+        Else
+            listBox_client.Items.Insert(0, s)
+        End If
+    End Sub
+
+    Protected Sub DeleteClientFromListBox(ByVal s As String)
+        If (listBox_client.InvokeRequired) Then
+            Dim d As New DeletClientFromList(AddressOf DeleteClientFromListBox)
+            Me.Invoke(d, New Object(0) {s})
+        Else
+            ' The string must match an entry added on connect. Otherwise IndexOf gives -1 and
+            ' RemoveAt throws.
+            listBox_client.Items.RemoveAt(listBox_client.Items.IndexOf(s))
+        End If
+    End Sub
+
+    Protected Sub AddRecvToTextBox(ByVal s As String)
+        If (richTextBox1.InvokeRequired) Then
+            Dim d As New AddRecvToText(AddressOf AddRecvToTextBox)
+            Me.Invoke(d, New Object(0) {s})
+        Else
+            richTextBox1.AppendText(s)
+        End If
+    End Sub
+
+
+    Private Sub button_send_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button_send.Click
+        Dim datagram As Byte() = System.Text.Encoding.ASCII.GetBytes(textBox_send.Text)
+        For Each sock As Socket In m_aryClients
+            sock.Send(datagram)
+        Next
+    End Sub
+End Class

@@ -1,0 +1,12 @@
+Imports System
+Imports System.Net.Sockets
+Imports System.Text
+Public Class StateObject
+    Public workSocket As Socket = Nothing
+    Public Const BufferSize As Integer = 1024
+    ''' <summary>
+    ''' The VB bound is inclusive, so this holds 1025 bytes.
+    ''' </summary>
+    Public buffer(BufferSize) As Byte
+    Public sb As New StringBuilder()
+End Class
