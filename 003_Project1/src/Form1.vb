@@ -296,7 +296,7 @@ Partial Friend Class Form1
         End If
 
 
-        key = "CANBUAD1"
+        key = "CANBAUD1"
         result = ZN_GetDevConfigUDP(key, cfgbuf(0))
         If result = 1 Then
 
