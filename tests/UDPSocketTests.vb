@@ -12,6 +12,8 @@ Public Class UDPSocketTests
         End Using
         Using peer As New UdpClient(New IPEndPoint(IPAddress.Loopback, 0)), form As New UDPSocket.Form1()
             form.Show()
+            ' Sending before connecting does nothing.
+            Find(Of Button)(form, "BUTTON_SEND").PerformClick()
             Find(Of TextBox)(form, "TEXT_SRCPORT").Text = localPort.ToString()
             Find(Of TextBox)(form, "TEXT_IP").Text = "127.0.0.1"
             Find(Of TextBox)(form, "TEXT_PORT").Text = CType(peer.Client.LocalEndPoint, IPEndPoint).Port.ToString()

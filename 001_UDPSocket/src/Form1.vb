@@ -14,13 +14,17 @@ Public Class Form1
         m_ipeDst = New IPEndPoint(ip, DstPort)
         Dim ipeSrc As IPEndPoint = New IPEndPoint(IPAddress.Any, Port)
 
+        ' A second connect stops the timer and closes the first socket, which still holds its
+        ' local port.
+        Timer1.Enabled = False
+        If m_sClinet IsNot Nothing Then m_sClinet.Close()
         m_sClinet = New Socket(AddressFamily.InterNetwork, _
                                SocketType.Dgram, _
                                ProtocolType.Udp)        '创建套接字
         m_sClinet.Bind(ipeSrc)
-        ' The 1 ms timeout keeps each tick's ReceiveFrom from stalling the UI; when nothing
-        ' arrives it throws a SocketException, which the tick's Catch ignores.
-        m_sClinet.ReceiveTimeout = 1              '设置1毫秒钟每轮调用Receive
+        ' Non-blocking, so each tick's ReceiveFrom does not stall the UI; when nothing has
+        ' arrived it throws a SocketException (WouldBlock), which the tick's Catch ignores.
+        m_sClinet.Blocking = False              '设置非阻塞,每轮调用Receive不等待
         ' The timer is started only after Bind, so Tick always has a socket.
         Timer1.Enabled = True
     End Sub
@@ -28,7 +32,8 @@ Public Class Form1
     Private Sub BUTTON_SEND_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BUTTON_SEND.Click
         Dim strMsg As String = TEXT_SEND.Text
         Dim msgbuf As Byte() = ASCIIEncoding.ASCII.GetBytes(strMsg)                   '将字符串转化为字节数组,即编码
-        ' Requires BUTTON_CONNECT to have run first.
+        ' Nothing is sent before BUTTON_CONNECT has made the socket.
+        If m_sClinet Is Nothing Then Exit Sub
         m_sClinet.SendTo(msgbuf, msgbuf.Length, SocketFlags.None, m_ipeDst)           '转化为字节流方式发送
     End Sub
     
@@ -46,6 +51,16 @@ Public Class Form1
             richTextBox1.AppendText(szBuf)
 
         Catch sExcept As SocketException
+            ' WouldBlock only says that nothing has arrived; any other error is shown, one at a time.
+            If sExcept.SocketErrorCode <> SocketError.WouldBlock Then
+                Timer1.Enabled = False
+                MsgBox(sExcept.Message)
+                Timer1.Enabled = True
+            End If
         End Try
+    End Sub
+
+    Private Sub Form1_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        If m_sClinet IsNot Nothing Then m_sClinet.Close()
     End Sub
 End Class
