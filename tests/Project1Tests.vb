@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Threading.Tasks
 Imports Xunit
 
 Public Class Project1Tests
@@ -106,6 +107,16 @@ Public Class Project1Tests
             For i As Integer = 0 To Fields.Length - 1
                 Find(Of TextBox)(m_form, Fields(i)).Text = device.Values(i)
             Next
+            ' A device that takes the change but does not keep it fails the read-back.
+            Dim kept As String = File.ReadAllText(m_table)
+            Dim revert As Task = Task.Run(Sub()
+                                              Do While File.ReadAllText(m_table) = kept
+                                                  Threading.Thread.Sleep(10)
+                                              Loop
+                                              File.WriteAllText(m_table, kept)
+                                          End Sub)
+            Assert.Equal({"更改信息失败"}, Click("Command3", "88888"))
+            revert.Wait()
             Assert.Equal({"更改信息成功"}, Click("Command3", "88888"))
 
             For Each field As TextBox In Fields.Select(Function(name) Find(Of TextBox)(m_form, name))

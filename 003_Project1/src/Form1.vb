@@ -461,22 +461,22 @@ Partial Friend Class Form1
 
         key = "CAN1_WORK_PORT"
 
-        result = ZN_SetModifyConfigUDP(key, WORK_PORT.Text)
+        result = result And ZN_SetModifyConfigUDP(key, WORK_PORT.Text)
 
         key = "CAN1_DES_IP1"
-        result = ZN_SetModifyConfigUDP(key, DSP_IP_1.Text)
+        result = result And ZN_SetModifyConfigUDP(key, DSP_IP_1.Text)
 
         key = "CAN1_DES_PORT1"
-        result = ZN_SetModifyConfigUDP(key, DSP_PORT_1.Text)
+        result = result And ZN_SetModifyConfigUDP(key, DSP_PORT_1.Text)
 
 
         key = "CAN1_BAUD"
-        result = ZN_SetModifyConfigUDP(key, CAN_1_BAUD.Text)
+        result = result And ZN_SetModifyConfigUDP(key, CAN_1_BAUD.Text)
 
         key = "CAN1_LISTEN_MD"
-        result = ZN_SetModifyConfigUDP(key, CAN_1_WORK_MODE.Text)
+        result = result And ZN_SetModifyConfigUDP(key, CAN_1_WORK_MODE.Text)
 
-        ' Only the result of the last set, CAN1_LISTEN_MD, is checked before sending.
+        ' A set that failed in any of the six fails the whole change before it is sent.
         If result <> 1 Then
             Modify_CANNew = 0
             Exit Function
@@ -509,7 +509,7 @@ Partial Friend Class Form1
         ''Name
         key = "NAME"
         If ZN_GetDevConfigUDP(key, cfgbuf(0)) = 1 Then
-            If String.Compare(Text_Name.Text, System.Text.Encoding.ASCII.GetString(cfgbuf), StringComparison.Ordinal) = 0 Then
+            If String.Compare(Text_Name.Text, System.Text.Encoding.ASCII.GetString(cfgbuf).Split(Chr(0))(0), StringComparison.Ordinal) <> 0 Then
                 Modify_CANNew = 0
                 Exit Function
             End If
@@ -519,7 +519,7 @@ Partial Friend Class Form1
         ''WORK_PORT
         key = "CAN1_WORK_PORT"
         If ZN_GetDevConfigUDP(key, cfgbuf(0)) = 1 Then
-            If String.Compare(WORK_PORT.Text, System.Text.Encoding.ASCII.GetString(cfgbuf), StringComparison.Ordinal) = 0 Then
+            If String.Compare(WORK_PORT.Text, System.Text.Encoding.ASCII.GetString(cfgbuf).Split(Chr(0))(0), StringComparison.Ordinal) <> 0 Then
                 Modify_CANNew = 0
                 Exit Function
             End If
@@ -529,7 +529,7 @@ Partial Friend Class Form1
         ''DSP_IP_1
         key = "CAN1_DES_IP1"
         If ZN_GetDevConfigUDP(key, cfgbuf(0)) = 1 Then
-            If String.Compare(DSP_IP_1.Text, System.Text.Encoding.ASCII.GetString(cfgbuf), StringComparison.Ordinal) = 0 Then
+            If String.Compare(DSP_IP_1.Text, System.Text.Encoding.ASCII.GetString(cfgbuf).Split(Chr(0))(0), StringComparison.Ordinal) <> 0 Then
                 Modify_CANNew = 0
                 Exit Function
             End If
@@ -539,7 +539,7 @@ Partial Friend Class Form1
         ''DSP_PORT_1
         key = "CAN1_DES_PORT1"
         If ZN_GetDevConfigUDP(key, cfgbuf(0)) = 1 Then
-            If String.Compare(DSP_PORT_1.Text, System.Text.Encoding.ASCII.GetString(cfgbuf), StringComparison.Ordinal) = 0 Then
+            If String.Compare(DSP_PORT_1.Text, System.Text.Encoding.ASCII.GetString(cfgbuf).Split(Chr(0))(0), StringComparison.Ordinal) <> 0 Then
                 Modify_CANNew = 0
                 Exit Function
             End If
@@ -550,7 +550,7 @@ Partial Friend Class Form1
 
         key = "CAN1_BAUD"
         If ZN_GetDevConfigUDP(key, cfgbuf(0)) = 1 Then
-            If String.Compare(CAN_1_BAUD.Text, System.Text.Encoding.ASCII.GetString(cfgbuf), StringComparison.Ordinal) = 0 Then
+            If String.Compare(CAN_1_BAUD.Text, System.Text.Encoding.ASCII.GetString(cfgbuf).Split(Chr(0))(0), StringComparison.Ordinal) <> 0 Then
                 Modify_CANNew = 0
                 Exit Function
             End If
@@ -560,7 +560,7 @@ Partial Friend Class Form1
         ''CAN_1_WORK_MODE
         key = "CAN1_LISTEN_MD"
         If ZN_GetDevConfigUDP(key, cfgbuf(0)) = 1 Then
-            If String.Compare(CAN_1_WORK_MODE.Text, System.Text.Encoding.ASCII.GetString(cfgbuf), StringComparison.Ordinal) = 0 Then
+            If String.Compare(CAN_1_WORK_MODE.Text, System.Text.Encoding.ASCII.GetString(cfgbuf).Split(Chr(0))(0), StringComparison.Ordinal) <> 0 Then
                 Modify_CANNew = 0
                 Exit Function
             End If
@@ -617,22 +617,27 @@ Partial Friend Class Form1
         ' and in the read-back below.
         key = "C1_PORT"
 
-        result = ZN_SetModifyConfigUDP(key, WORK_PORT.Text)
+        result = result And ZN_SetModifyConfigUDP(key, WORK_PORT.Text)
 
 
         key = "CANDESIP1"
-        result = ZN_SetModifyConfigUDP(key, DSP_IP_1.Text)
+        result = result And ZN_SetModifyConfigUDP(key, DSP_IP_1.Text)
 
         key = "CANDESPORT1"
-        result = ZN_SetModifyConfigUDP(key, DSP_PORT_1.Text)
+        result = result And ZN_SetModifyConfigUDP(key, DSP_PORT_1.Text)
 
 
         key = "CANBAUD1"
-        result = ZN_SetModifyConfigUDP(key, CAN_1_BAUD.Text)
+        result = result And ZN_SetModifyConfigUDP(key, CAN_1_BAUD.Text)
 
         key = "CANLISTENMD1"
-        result = ZN_SetModifyConfigUDP(key, CAN_1_WORK_MODE.Text)
+        result = result And ZN_SetModifyConfigUDP(key, CAN_1_WORK_MODE.Text)
 
+        If result <> 1 Then
+            Modify_CANOld = 0
+            Exit Function
+
+        End If
 
         ''modify dev by mac and ip
         result = ZN_ModifyDevUDPbyMACAndIP(szmac, szip, Password, devtype)
@@ -661,7 +666,7 @@ Partial Friend Class Form1
         ''Name
         key = "NAME"
         If ZN_GetDevConfigUDP(key, cfgbuf(0)) = 1 Then
-            If String.Compare(Text_Name.Text, System.Text.Encoding.ASCII.GetString(cfgbuf), StringComparison.Ordinal) = 0 Then
+            If String.Compare(Text_Name.Text, System.Text.Encoding.ASCII.GetString(cfgbuf).Split(Chr(0))(0), StringComparison.Ordinal) <> 0 Then
                 Modify_CANOld = 0
                 Exit Function
             End If
@@ -671,7 +676,7 @@ Partial Friend Class Form1
         ''WORK_PORT
         key = "C1_PORT"
         If ZN_GetDevConfigUDP(key, cfgbuf(0)) = 1 Then
-            If String.Compare(WORK_PORT.Text, System.Text.Encoding.ASCII.GetString(cfgbuf), StringComparison.Ordinal) = 0 Then
+            If String.Compare(WORK_PORT.Text, System.Text.Encoding.ASCII.GetString(cfgbuf).Split(Chr(0))(0), StringComparison.Ordinal) <> 0 Then
                 Modify_CANOld = 0
                 Exit Function
             End If
@@ -681,7 +686,7 @@ Partial Friend Class Form1
         ''DSP_IP_1
         key = "CANDESIP1"
         If ZN_GetDevConfigUDP(key, cfgbuf(0)) = 1 Then
-            If String.Compare(DSP_IP_1.Text, System.Text.Encoding.ASCII.GetString(cfgbuf), StringComparison.Ordinal) = 0 Then
+            If String.Compare(DSP_IP_1.Text, System.Text.Encoding.ASCII.GetString(cfgbuf).Split(Chr(0))(0), StringComparison.Ordinal) <> 0 Then
                 Modify_CANOld = 0
                 Exit Function
             End If
@@ -691,7 +696,7 @@ Partial Friend Class Form1
         ''DSP_PORT_1
         key = "CANDESPORT1"
         If ZN_GetDevConfigUDP(key, cfgbuf(0)) = 1 Then
-            If String.Compare(DSP_PORT_1.Text, System.Text.Encoding.ASCII.GetString(cfgbuf), StringComparison.Ordinal) = 0 Then
+            If String.Compare(DSP_PORT_1.Text, System.Text.Encoding.ASCII.GetString(cfgbuf).Split(Chr(0))(0), StringComparison.Ordinal) <> 0 Then
                 Modify_CANOld = 0
                 Exit Function
             End If
@@ -702,7 +707,7 @@ Partial Friend Class Form1
 
         key = "CANBAUD1"
         If ZN_GetDevConfigUDP(key, cfgbuf(0)) = 1 Then
-            If String.Compare(CAN_1_BAUD.Text, System.Text.Encoding.ASCII.GetString(cfgbuf), StringComparison.Ordinal) = 0 Then
+            If String.Compare(CAN_1_BAUD.Text, System.Text.Encoding.ASCII.GetString(cfgbuf).Split(Chr(0))(0), StringComparison.Ordinal) <> 0 Then
                 Modify_CANOld = 0
                 Exit Function
             End If
@@ -712,7 +717,7 @@ Partial Friend Class Form1
         ''CAN_1_WORK_MODE
         key = "CANLISTENMD1"
         If ZN_GetDevConfigUDP(key, cfgbuf(0)) = 1 Then
-            If String.Compare(CAN_1_WORK_MODE.Text, System.Text.Encoding.ASCII.GetString(cfgbuf), StringComparison.Ordinal) = 0 Then
+            If String.Compare(CAN_1_WORK_MODE.Text, System.Text.Encoding.ASCII.GetString(cfgbuf).Split(Chr(0))(0), StringComparison.Ordinal) <> 0 Then
                 Modify_CANOld = 0
                 Exit Function
             End If
