@@ -44,6 +44,14 @@ Public Class TCPServerTests
 
             a.Close()
             Assert.True(WaitFor(Function() Not clients.Items.Contains(nameA)))
+            ' A client that resets its connection is dropped as well, and the server goes on.
+            Dim c As New TcpClient()
+            c.Connect(IPAddress.Loopback, port)
+            Dim nameC As String = c.Client.LocalEndPoint.ToString()
+            Assert.True(WaitFor(Function() clients.Items.Contains(nameC)))
+            c.Client.LingerState = New LingerOption(True, 0)
+            c.Client.Close()
+            Assert.True(WaitFor(Function() Not clients.Items.Contains(nameC)))
             Assert.Equal(New Object() {nameB}, clients.Items.Cast(Of Object)().ToArray())
             b.Close()
             Assert.True(WaitFor(Function() clients.Items.Count = 0))

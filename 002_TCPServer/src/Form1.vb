@@ -5,14 +5,17 @@ Public Class Form1
     Delegate Sub AddClientToList(ByVal strName As String)
     Delegate Sub DeletClientFromList(ByVal strName As String)
     Delegate Sub AddRecvToText(ByVal strName As String)
-    Private m_aryClients As New ArrayList
+    ' Socket callback threads add and remove clients while the UI thread sends to them.
+    Private m_aryClients As ArrayList = ArrayList.Synchronized(New ArrayList)
     Private m_sServer As Socket
 
     Private Sub button_StartServer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button_StartServer.Click
         Dim aryLocalAddr() As IPAddress = Nothing
-        ' Parsing happens outside the Try, so non-numeric port text throws here rather than
-        ' returning quietly.
-        Dim port As Integer = Integer.Parse(textBox_port.Text)
+        ' Port text that is not a number does not start the server.
+        Dim port As Integer
+        If Not Integer.TryParse(textBox_port.Text, port) Then
+            Return
+        End If
 
         Try
             'IP address  
@@ -31,6 +34,8 @@ Public Class Form1
             Return
         End If
 
+        ' Starting again closes the socket of the previous start.
+        If m_sServer IsNot Nothing Then m_sServer.Close()
         m_sServer = New System.Net.Sockets.Socket(System.Net.Sockets.AddressFamily.InterNetwork, System.Net.Sockets.SocketType.Stream, System.Net.Sockets.ProtocolType.Tcp)
         ' Binds only the first address from the host lookup. The socket is IPv4, so that address
         ' must be IPv4 too.
@@ -42,13 +47,20 @@ Public Class Form1
 
     Protected Overridable Sub OnAccepted(ByVal ar As IAsyncResult)
         Dim sListen As Socket = CType(ar.AsyncState, Socket)
-        Dim sock As Socket = sListen.EndAccept(ar)
+        Dim sock As Socket
+        Try
+            sock = sListen.EndAccept(ar)
+        Catch ex As ObjectDisposedException
+            ' The listening socket was closed by a new start.
+            Return
+        End Try
         m_aryClients.Add(sock)
 
         AddClientToListBox(sock.RemoteEndPoint.ToString())
 
         Dim state As StateObject = New StateObject
         state.workSocket = sock
+        state.clientName = sock.RemoteEndPoint.ToString()
         ' Accept is re-armed before receiving, because each BeginAccept yields only one
         ' connection.
         m_sServer.BeginAccept(New AsyncCallback(AddressOf OnAccepted), m_sServer)
@@ -58,11 +70,16 @@ Public Class Form1
         Dim content As String = String.Empty
         Dim state As StateObject = CType(ar.AsyncState, StateObject)
         Dim sock As Socket = state.workSocket
-        Dim bytesRead As Integer = sock.EndReceive(ar)
+        Dim bytesRead As Integer = 0
+        Try
+            bytesRead = sock.EndReceive(ar)
+        Catch ex As SocketException
+            ' A reset connection is handled as a closed one.
+        End Try
         ' Zero bytes means the peer closed its side.
         If bytesRead = 0 Then
-            ' The endpoint is read before Close, because it cannot be read from a closed socket.
-            DeleteClientFromListBox(sock.RemoteEndPoint.ToString())
+            ' The endpoint kept at accept is used, because a reset or closed socket has none.
+            DeleteClientFromListBox(state.clientName)
             m_aryClients.Remove(sock)
             sock.Close()
         Else
@@ -106,8 +123,13 @@ Public Class Form1
 
     Private Sub button_send_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles button_send.Click
         Dim datagram As Byte() = System.Text.Encoding.ASCII.GetBytes(textBox_send.Text)
-        For Each sock As Socket In m_aryClients
-            sock.Send(datagram)
+        For Each sock As Socket In m_aryClients.ToArray()
+            ' A client that has just reset its connection does not stop the others'; its
+            ' receive callback removes it.
+            Try
+                sock.Send(datagram)
+            Catch ex As SocketException
+            End Try
         Next
     End Sub
 End Class
