@@ -116,7 +116,7 @@ Public Class Project1Tests
                                               File.WriteAllText(m_table, kept)
                                           End Sub)
             Assert.Equal({"更改信息失败"}, Click("Command3", "88888"))
-            revert.Wait()
+            Assert.True(revert.Wait(5000))
             Assert.Equal({"更改信息成功"}, Click("Command3", "88888"))
 
             For Each field As TextBox In Fields.Select(Function(name) Find(Of TextBox)(m_form, name))
