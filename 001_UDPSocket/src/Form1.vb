@@ -4,7 +4,7 @@ Imports System.Text
 Public Class Form1
 
 
-    Dim m_sClinet As Socket = Nothing        'UDP客户端SOKET
+    Dim m_sClient As Socket = Nothing        'UDP客户端SOKET
     Dim m_ipeDst As IPEndPoint
 
     Private Sub BUTTON_CONNECT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BUTTON_CONNECT.Click
@@ -17,14 +17,14 @@ Public Class Form1
         ' A second connect stops the timer and closes the first socket, which still holds its
         ' local port.
         Timer1.Enabled = False
-        If m_sClinet IsNot Nothing Then m_sClinet.Close()
-        m_sClinet = New Socket(AddressFamily.InterNetwork, _
+        If m_sClient IsNot Nothing Then m_sClient.Close()
+        m_sClient = New Socket(AddressFamily.InterNetwork, _
                                SocketType.Dgram, _
                                ProtocolType.Udp)        '创建套接字
-        m_sClinet.Bind(ipeSrc)
+        m_sClient.Bind(ipeSrc)
         ' Non-blocking, so each tick's ReceiveFrom does not stall the UI; when nothing has
         ' arrived it throws a SocketException (WouldBlock), which the tick's Catch ignores.
-        m_sClinet.Blocking = False              '设置非阻塞,每轮调用Receive不等待
+        m_sClient.Blocking = False              '设置非阻塞,每轮调用Receive不等待
         ' The timer is started only after Bind, so Tick always has a socket.
         Timer1.Enabled = True
     End Sub
@@ -33,8 +33,8 @@ Public Class Form1
         Dim strMsg As String = TEXT_SEND.Text
         Dim msgbuf As Byte() = ASCIIEncoding.ASCII.GetBytes(strMsg)                   '将字符串转化为字节数组,即编码
         ' Nothing is sent before BUTTON_CONNECT has made the socket.
-        If m_sClinet Is Nothing Then Exit Sub
-        m_sClinet.SendTo(msgbuf, msgbuf.Length, SocketFlags.None, m_ipeDst)           '转化为字节流方式发送
+        If m_sClient Is Nothing Then Exit Sub
+        m_sClient.SendTo(msgbuf, msgbuf.Length, SocketFlags.None, m_ipeDst)           '转化为字节流方式发送
     End Sub
     
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -46,8 +46,8 @@ Public Class Form1
             Dim ipeSrc As IPEndPoint = New IPEndPoint(IPAddress.Any, 0)
             Dim eptempSrc As EndPoint = ipeSrc
             ' Reads at most one datagram per tick.
-            Dim nReaded As Integer = m_sClinet.ReceiveFrom(recvbuff, eptempSrc)     '接收数据包
-            Dim szBuf As String = ASCIIEncoding.ASCII.GetString(recvbuff, 0, nReaded)       '将字节数组转化为字符串(字节流转化为规定编码)
+            Dim nRead As Integer = m_sClient.ReceiveFrom(recvbuff, eptempSrc)     '接收数据包
+            Dim szBuf As String = ASCIIEncoding.ASCII.GetString(recvbuff, 0, nRead)       '将字节数组转化为字符串(字节流转化为规定编码)
             richTextBox1.AppendText(szBuf)
 
         Catch sExcept As SocketException
@@ -61,6 +61,6 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
-        If m_sClinet IsNot Nothing Then m_sClinet.Close()
+        If m_sClient IsNot Nothing Then m_sClient.Close()
     End Sub
 End Class
