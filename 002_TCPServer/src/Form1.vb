@@ -3,7 +3,7 @@ Imports System.Net.Sockets
 
 Public Class Form1
     Delegate Sub AddClientToList(ByVal strName As String)
-    Delegate Sub DeletClientFromList(ByVal strName As String)
+    Delegate Sub DeleteClientFromList(ByVal strName As String)
     Delegate Sub AddRecvToText(ByVal strName As String)
     ' Socket callback threads add and remove clients while the UI thread sends to them.
     Private m_aryClients As ArrayList = ArrayList.Synchronized(New ArrayList)
@@ -67,7 +67,6 @@ Public Class Form1
         sock.BeginReceive(state.buffer, 0, StateObject.BufferSize, SocketFlags.None, AddressOf ReadCallback, state)
     End Sub
     Protected  Overridable Sub ReadCallback(ByVal ar As IAsyncResult) 
-        Dim content As String = String.Empty
         Dim state As StateObject = CType(ar.AsyncState, StateObject)
         Dim sock As Socket = state.workSocket
         Dim bytesRead As Integer = 0
@@ -102,7 +101,7 @@ Public Class Form1
 
     Protected Sub DeleteClientFromListBox(ByVal s As String)
         If (listBox_client.InvokeRequired) Then
-            Dim d As New DeletClientFromList(AddressOf DeleteClientFromListBox)
+            Dim d As New DeleteClientFromList(AddressOf DeleteClientFromListBox)
             Me.Invoke(d, New Object(0) {s})
         Else
             ' The string must match an entry added on connect. Otherwise IndexOf gives -1 and
