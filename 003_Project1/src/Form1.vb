@@ -92,18 +92,18 @@ Partial Friend Class Form1
     ''' ends.
     ''' </summary>
     Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
-        Dim szname() As Byte
-        Dim DevHandle() As Byte
+        Dim szip() As Byte
+        Dim szver() As Byte
         Dim szmac() As Byte
         Dim DevType As Byte
-        Dim DevHead As Byte
-        Dim DevKey As Integer
+        Dim ipmode As Byte
+        Dim tcpport As Integer
         Dim i As Integer
         Dim item As System.Windows.Forms.ListViewItem
         ' The native search writes into these arrays through their first element, so they must be
-        ' allocated before the call: 21 bytes for the name, 21 for the handle, 31 for the MAC.
-        ReDim szname(20)
-        ReDim DevHandle(20)
+        ' allocated before the call: 21 bytes for the IP, 21 for the version, 31 for the MAC.
+        ReDim szip(20)
+        ReDim szver(20)
         ReDim szmac(30)
         'clear listview
         ClearDevices()
@@ -114,11 +114,11 @@ Partial Friend Class Form1
         For i = 0 To 200
             ' A return of 1 means a device was copied into the buffers. The same buffers are
             ' reused for each device without being zeroed.
-            While ZN_GetSearchDev(szname(0), DevHandle(0), szmac(0), DevType, DevHead, DevKey) = 1
-                ' The first column is filled from szname. Command2_Click and Command3_Click read
+            While ZN_GetSearchDev(szip(0), szver(0), szmac(0), DevType, ipmode, tcpport) = 1
+                ' The first column is filled from szip. Command2_Click and Command3_Click read
                 ' this text back as the device IP. GetString decodes all 21 bytes and stops at no
                 ' zero byte.
-                item = ListView_Dev.Items.Add(System.Text.Encoding.ASCII.GetString(szname))
+                item = ListView_Dev.Items.Add(System.Text.Encoding.ASCII.GetString(szip))
                 ''set type
                 If item.SubItems.Count > 1 Then
                     item.SubItems(1).Text = GetDevType(DevType)
@@ -136,9 +136,9 @@ Partial Friend Class Form1
                 ''set Port
                 If DevType >= &H30S Then
                     If item.SubItems.Count > 3 Then
-                        item.SubItems(3).Text = Str(DevKey)
+                        item.SubItems(3).Text = Str(tcpport)
                     Else
-                        item.SubItems.Insert(3, New System.Windows.Forms.ListViewItem.ListViewSubItem(Nothing, Str(DevKey)))
+                        item.SubItems.Insert(3, New System.Windows.Forms.ListViewItem.ListViewSubItem(Nothing, Str(tcpport)))
                     End If
                 End If
 
@@ -336,35 +336,35 @@ Partial Friend Class Form1
         Dim devtype_str As String
         Dim DevType As Byte
         Dim DevType_base As Integer
-        Dim DevHandle
+        Dim DevIndex
         Dim RetCode As Integer
         Dim szip As String
         Dim szmac As String
 
-        DevHandle = TryGetSelDev()
+        DevIndex = TryGetSelDev()
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
-        If DevHandle = -1 Then
+        If DevIndex = -1 Then
             Exit Sub
 
         End If
 
         ' Rows from Command1_Click always have subitems 1 and 2, so these reads do not go past the
         ' end.
-        szip = ListView_Dev.Items.Item(DevHandle).Text
+        szip = ListView_Dev.Items.Item(DevIndex).Text
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
-        devtype_str = ListView_Dev.Items.Item(DevHandle).SubItems(1).Text
+        devtype_str = ListView_Dev.Items.Item(DevIndex).SubItems(1).Text
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
-        szmac = ListView_Dev.Items.Item(DevHandle).SubItems(2).Text
+        szmac = ListView_Dev.Items.Item(DevIndex).SubItems(2).Text
 
         ' Val reads the leading number and stops at "(". For example, " 20(CANET-100T)" gives 20.
         DevType = Val(devtype_str)
@@ -599,7 +599,7 @@ Partial Friend Class Form1
         ''check if modi it
         If My.Forms.CDlgPwd.isOK() = 0 Then
 
-            result = 0
+            Modify_CANOld = 0
             Exit Function
         End If
 
@@ -735,32 +735,32 @@ Partial Friend Class Form1
         Dim devtype_str As String
         Dim DevType As Byte
         Dim DevType_Base As Integer
-        Dim DevHandle
+        Dim DevIndex
         Dim RetCode As Integer
         Dim szip As String
         Dim szmac As String
 
-        DevHandle = TryGetSelDev()
+        DevIndex = TryGetSelDev()
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
-        If DevHandle = -1 Then
+        If DevIndex = -1 Then
             Exit Sub
 
         End If
-        szip = ListView_Dev.Items.Item(DevHandle).Text
+        szip = ListView_Dev.Items.Item(DevIndex).Text
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
-        devtype_str = ListView_Dev.Items.Item(DevHandle).SubItems(1).Text
+        devtype_str = ListView_Dev.Items.Item(DevIndex).SubItems(1).Text
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
         'UPGRADE_WARNING: 无法解析默认属性。 更多信息 http://www.microsoft.com/chinese/ndp/useupgradewizard.asp
-        szmac = ListView_Dev.Items.Item(DevHandle).SubItems(2).Text
+        szmac = ListView_Dev.Items.Item(DevIndex).SubItems(2).Text
 
         ' Same Val parse as Command2_Click: the leading decimal of the type column.
         DevType = Val(devtype_str)
